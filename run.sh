@@ -9,7 +9,7 @@ x() { if [ -n "$DISPLAY" ]; then "$@"; else xvfb-run -a -s "-screen 0 1280x1024x
 if [ "$1" = test ]; then
   dotnet build tests -c Release -v q -nologo
   x mono "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
-    tests/bin/Release/net48/ORCAUketukeEdit.Tests.dll -parallel none
+    tests/bin/Release/net48/ORCAUketukeEdit.Tests.dll -parallel none -noshadow
 else
   dotnet build src -c Release -v q -nologo
   ini=src/bin/Release/net48/ORCAUketukeEdit.ini

@@ -169,7 +169,12 @@ Public Class frmMain
     End Sub
 
     Private Sub mnuHelpManual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpManual.Click
-        System.Diagnostics.Process.Start(Get_AppPath2() & "\manual.pdf")
+        Try
+            System.Diagnostics.Process.Start(Get_AppPath2() & "\manual.pdf")
+        Catch ex As System.ComponentModel.Win32Exception
+            'Mono 6.8 は文書を既定のアプリで開けない (mono/mono#19836) ので xdg-open に渡す
+            System.Diagnostics.Process.Start("xdg-open", Get_AppPath2() & "/manual.pdf")
+        End Try
     End Sub
 
     Private Sub mnuToolOption_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuToolOption.Click

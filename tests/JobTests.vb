@@ -57,6 +57,7 @@ Public Class JobTests
                                         frm.txtPass.Text = "7B4-92A-0001"
                                         frm.cmdRegist.PerformClick()
                                     End Sub, Sub(frmW) frmW.Close())
+        frm.Dispose()
         Assert.Equal("試用期間の残り日数：0日", strDay)
         Assert.False(blnTrial)
         Assert.Equal({"パスワードが正しくありません。"}, Messages)
