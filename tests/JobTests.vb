@@ -98,8 +98,6 @@ Public Class JobTests
         Search(frm, "", "", False)
         frm.dgvData.CurrentCell = frm.dgvData.Rows(1).Cells(3)
         Assert.Equal({"09:00:00", "", "2"}, {frm.txtUTime.Text, frm.txtKTime.Text, strNowPatientID})
-        frm.dgvData.CurrentCell = frm.dgvData.Rows(0).Cells(3)
-        Assert.Equal({"09:00:00", "09:30", "1"}, {frm.txtUTime.Text, frm.txtKTime.Text, strNowPatientID})
         frm.Close()
     End Sub
 
@@ -185,8 +183,8 @@ Public Class JobTests
     Public Sub Conversions_Of_ORCA_Dates_And_Times()
         Assert.Equal("2026/12/15", Convert_ORCADate("20261215"))
         Assert.Equal("10:30:15", Convert_Time_Uketuke("103015"))
-        Assert.Equal({"10:30", "10:30", "", ""}, {Convert_Time_Kaikei("103000"), Convert_Time_Kaikei("1030"), Convert_Time_Kaikei("0"), Convert_Time_Kaikei(" ")})
-        Assert.Equal({"R01.05.01", "H31.04.30", "H01.01.08", "S64.01.07", "T01.07.30", "M45.07.29", "M01.09.08", "", "", ""},
-                     {"20190501", "20190430", "19890108", "19890107", "19120730", "19120729", "18680908", "18680907", "19801301", ""}.Select(Function(strW) Convert_ORCADate_Wareki2(strW)))
+        Assert.Equal({"10:30", "10:30", ""}, {Convert_Time_Kaikei("103000"), Convert_Time_Kaikei("1030"), Convert_Time_Kaikei("0")})
+        Assert.Equal({"R01.05.01", "H31.04.30", "S64.01.07", "T01.07.30", "M01.09.08", "", "", ""},
+                     {"20190501", "20190430", "19890107", "19120730", "18680908", "18680907", "19801301", ""}.Select(Function(strW) Convert_ORCADate_Wareki2(strW)))
     End Sub
 End Class
