@@ -54,8 +54,12 @@ Module modORCA
     End Function
 
     '設定ファイル (プログラムのフォルダの ORCAUketukeEdit.ini, 1行に「名前=値」)
+    Public Function Get_SettingFile() As String
+        Return Get_AppPath() & "\ORCAUketukeEdit.ini"
+    End Function
+
     Public Function Get_Setting(ByVal strKey As String) As String
-        Dim strWFile As String = Get_AppPath() & "\ORCAUketukeEdit.ini"
+        Dim strWFile As String = Get_SettingFile()
         If File.Exists(strWFile) = False Then Return ""
         For Each strWLine As String In File.ReadAllLines(strWFile)
             If strWLine.StartsWith(strKey & "=") Then Return strWLine.Substring(strKey.Length + 1).Trim
@@ -64,7 +68,7 @@ Module modORCA
     End Function
 
     Public Function Save_Setting(ByVal strKey As String, ByVal strValue As String) As Integer
-        Dim strWFile As String = Get_AppPath() & "\ORCAUketukeEdit.ini"
+        Dim strWFile As String = Get_SettingFile()
         Dim lstWLines As New List(Of String)
         Try
             If File.Exists(strWFile) Then lstWLines.AddRange(File.ReadAllLines(strWFile))

@@ -7,7 +7,7 @@ Public Class JobTests
     '設定ファイルを消して ORCA の接続先を書き、試用で frmMain を開く
     Private Function Start_Main(Optional ByVal blnORCA As Boolean = True) As frmMain
         Dim frm As New frmMain
-        File.Delete(Get_AppPath() & "\ORCAUketukeEdit.ini")
+        File.Delete(Get_SettingFile())
         If blnORCA Then
             Save_Setting("ORCAIPAddress", "127.0.0.1")
             Save_Setting("ORCAPort", strPort)
@@ -29,7 +29,7 @@ Public Class JobTests
     Public Sub Trial_Start_Opens_Main_And_End_Closes_It()
         Dim strDay As String = ""
         Dim frm As New frmMain
-        File.Delete(Get_AppPath() & "\ORCAUketukeEdit.ini")
+        File.Delete(Get_SettingFile())
         Run(Sub() frm.Show(), Sub(frmW)
                                   strDay = CType(frmW, frmKaniPass).lblDay.Text
                                   CType(frmW, frmKaniPass).cmdTrial.PerformClick()
