@@ -18,8 +18,8 @@ Public Class frmMain
             MessageBox.Show("受付時刻を認識できません。", "保存エラー", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If
-        strWDate = Date.Today.ToString("yyyy/MM/dd") & " " & txtKTime.Text & ":00"
-        If IsDate(strWDate) = False Then
+        strWDate = Date.Today.ToString("yyyy/MM/dd") & " " & txtKTime.Text
+        If txtKTime.Text.Length > 0 AndAlso IsDate(strWDate) = False Then
             MessageBox.Show("会計時刻を認識できません。", "保存エラー", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If

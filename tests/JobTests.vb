@@ -120,6 +120,13 @@ Public Class JobTests
         Assert.Equal({"データを変更しました。"}, Messages)
         Assert.Equal({"10:20:00", "10:45"}, {frm.dgvData.Rows(2).Cells(1).Value, frm.dgvData.Rows(2).Cells(2).Value})
         Assert.Equal("102000 1045", Read_Times("3"))
+        frm.txtKTime.Text = "10:50:30"
+        Run(Sub() frm.cmdSave.PerformClick())
+        Assert.Equal("102000 105030", Read_Times("3"))
+        frm.txtKTime.Text = ""
+        Run(Sub() frm.cmdSave.PerformClick())
+        Assert.Equal({"データを変更しました。"}, Messages)
+        Assert.Equal("102000 0", Read_Times("3"))
         frm.Close()
     End Sub
 
