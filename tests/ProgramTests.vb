@@ -1,7 +1,7 @@
 Imports System.IO
 
-'../shared/JOBS.md の仕事ごとのテスト。stubs/orca-db.sh の ORCA 代用データベースを使う
-Public Class JobTests
+'利用者の操作ごとのテスト。stubs/orca-db.sh の ORCA 代用データベースを使う
+Public Class ProgramTests
     Private ReadOnly strPort As String = If(Environment.GetEnvironmentVariable("ORCA_PORT"), "15432")
 
     '設定ファイルを消して ORCA の接続先を書き、試用で frmMain を開く
